@@ -1,5 +1,6 @@
 using System;
 using System.ComponentModel;
+using System.Drawing.Design;
 using System.IO;
 using System.Windows.Forms;
 using System.Windows.Forms.Design;
@@ -7,20 +8,32 @@ using System.Windows.Forms.Design;
 namespace fenvavik.utils
 {
     /// <summary>
-    /// Property grid editor for an image path. The chosen file is given relative to the program's
-    /// folder when it lies beneath it, else as its full path, which then replaces the controller's
-    /// images base path.
+    /// Property grid editor for an image path: a file dialog. The chosen file is given relative to
+    /// the program's folder when it lies beneath it, else as its full path, which then replaces the
+    /// controller's images base path. Cancelled, or outside a property grid, the value stays.
+    /// Mono's FileNameEditor is not implemented, so the dialog is opened here.
     /// </summary>
-    public class RelativeFileNameEditor : FileNameEditor
+    public class RelativeFileNameEditor : UITypeEditor
     {
+        public override UITypeEditorEditStyle GetEditStyle(ITypeDescriptorContext context)
+        {
+            return UITypeEditorEditStyle.Modal;
+        }
+
         public override object EditValue(ITypeDescriptorContext context, IServiceProvider provider, object value)
         {
-            object chosen = base.EditValue(context, provider, value);
-            if (chosen == value)
+            if (provider == null || provider.GetService(typeof(IWindowsFormsEditorService)) == null)
             {
                 return value;
             }
-            return ToRelative((string)chosen, Application.StartupPath);
+            using (OpenFileDialog dialog = new OpenFileDialog())
+            {
+                if (dialog.ShowDialog() != DialogResult.OK)
+                {
+                    return value;
+                }
+                return ToRelative(dialog.FileName, Application.StartupPath);
+            }
         }
 
         internal static string ToRelative(string path, string folder)
