@@ -55,6 +55,18 @@ Public Class SplashTests
     End Sub
 
     <Fact>
+    Public Sub OpensCentredWithRoundedCorners()
+        Dim form As New splash.Frm_Splash()
+        form.Show()
+        Dim screen As Rectangle = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea
+        Assert.Equal(screen.Left + (screen.Width - form.Width) \ 2, form.Left)
+        Assert.False(form.Region.IsVisible(1, 1))
+        Assert.True(form.Region.IsVisible(10, 1))
+        Assert.False(form.PtrFondoIncio.Region.IsVisible(1, 1))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub DragsWithThePointer()
         Dim form As New splash.Frm_Splash()
         form.Show()
