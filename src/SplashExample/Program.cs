@@ -29,15 +29,7 @@ namespace SplashExample
             appearance.TransparencyKey = new SerializableColor(Color.Magenta);
 
             SplashControler splash = new SplashControler(args[0], appearance);
-            splash.ShowSplash();
-            foreach (string step in Steps)
-            {
-                splash.setText(step);
-                System.Windows.Forms.Application.DoEvents();
-                Thread.Sleep(1000);
-            }
-            splash.HideSplash();
-            splash.Dispose();
+            ShowSteps(splash.ShowSplash, splash.setText, splash.HideSplash, splash.Dispose);
 
             SplashAppearanceColor colorAppearance = new SplashAppearanceColor();
             colorAppearance.ImagePath = args[1];
@@ -49,15 +41,23 @@ namespace SplashExample
             colorAppearance.Forecolor = new SerializableColor(Color.DarkBlue);
 
             SplashControlerColor colorSplash = new SplashControlerColor(args[0], colorAppearance);
-            colorSplash.ShowSplash();
+            ShowSteps(colorSplash.ShowSplash, colorSplash.setText, colorSplash.HideSplash, colorSplash.Dispose);
+        }
+
+        /// <summary>
+        /// The two controllers share no interface for these calls, so each hands them in.
+        /// </summary>
+        static void ShowSteps(Action show, Action<string> setText, Action hide, Action dispose)
+        {
+            show();
             foreach (string step in Steps)
             {
-                colorSplash.setText(step);
+                setText(step);
                 System.Windows.Forms.Application.DoEvents();
                 Thread.Sleep(1000);
             }
-            colorSplash.HideSplash();
-            colorSplash.Dispose();
+            hide();
+            dispose();
         }
     }
 }
