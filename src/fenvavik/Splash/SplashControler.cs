@@ -57,7 +57,13 @@ namespace fenvavik.Splash
 
         public void Dispose()
         {
+            // The view does not dispose its background image, which holds the image file open.
+            Image image = mSplashView.BackgroundImage;
             mSplashView.Dispose();
+            if (image != null)
+            {
+                image.Dispose();
+            }
         }
 
 
@@ -71,7 +77,12 @@ namespace fenvavik.Splash
                 this.mAppearance = (SplashAppearance)value;
                 this.mSplashView.Size = this.mAppearance.ViewSize;
 
+                Image oldImage = this.mSplashView.BackgroundImage;
                 this.mSplashView.BackgroundImage = TryLoadBitmap(this.mAppearance.ImagePath);
+                if (oldImage != null)
+                {
+                    oldImage.Dispose();
+                }
 
                 this.mSplashView.mLbInfo.Location = this.mAppearance.LabelLocation;
                 this.mSplashView.mLbInfo.Size = this.mAppearance.LabelSize;
