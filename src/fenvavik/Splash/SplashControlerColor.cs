@@ -130,9 +130,7 @@ namespace fenvavik.Splash
                 // An unreadable or non-image file returns null instead of throwing.
                 try
                 {
-                    Bitmap image = new Bitmap(actualPath);
-
-                    return image;
+                    return new Bitmap(actualPath);
                 }
                 catch
                 {
