@@ -12,7 +12,7 @@ Public Class Frm_Splash
     Public Shared moux As Integer
     Public Shared mouy As Integer
     Private Shared CERRAR_SPLASH_SIGNAL As String = My.Application.Info.DirectoryPath & "\Slash_Finished.sig"
-    Public Shared valor As Boolean = False
+    Public Shared dragging As Boolean = False
 
 
     ''' <summary>
@@ -57,7 +57,7 @@ Public Class Frm_Splash
 
 
     Private Sub PtrFondoIncio_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseDown, PtrLogo.MouseDown, PtrLogo.MouseDown, PtrFondoIncio.MouseDown, lbl_state.MouseDown, LabelX1.MouseDown
-        valor = True
+        dragging = True
         ' The cursor's offset from the form corner is kept during the drag, so the grabbed point
         ' stays under the cursor.
         moux = Cursor.Position.X - Me.Left
@@ -66,14 +66,14 @@ Public Class Frm_Splash
 
 
     Private Sub PtrFondoIncio_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseMove, PtrLogo.MouseMove, PtrLogo.MouseMove, PtrFondoIncio.MouseMove, lbl_state.MouseMove, LabelX1.MouseMove
-        If valor = True Then
+        If dragging = True Then
             Me.Top = Cursor.Position.Y - mouy
             Me.Left = Cursor.Position.X - moux
         End If
     End Sub
 
     Private Sub PtrFondoIncio_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseUp, PtrLogo.MouseUp, PtrLogo.MouseUp, PtrFondoIncio.MouseUp, lbl_state.MouseUp, LabelX1.MouseUp
-        valor = False
+        dragging = False
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
