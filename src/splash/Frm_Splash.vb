@@ -30,7 +30,7 @@ Public Class Frm_Splash
 
   
 
-    Private Sub AfterSplash_Load(ByVal sender As System.Object, _
+    Private Sub Frm_Splash_Load(ByVal sender As System.Object, _
                             ByVal e As System.EventArgs) Handles MyBase.Load
 
 
